@@ -1,0 +1,3 @@
+Public Class frmCode
+    'Shows code, input or output of Brainfuck
+End Class
