@@ -64,7 +64,7 @@ Public Class Interpreter
                 InputIndex += Direction
             Case "["
                 If Memory.GetValue(MemoryIndex) = 0 Then
-                    CommandIndex = FindIndex(Commands, CommandIndex, Commands.TextLength, "]", 1) + Direction
+                    CommandIndex = FindIndex(Commands, CommandIndex, Commands.TextLength, "]", 1)
                 End If
             Case "]"
                 If Memory.GetValue(MemoryIndex) <> 0 Then

@@ -50,6 +50,7 @@ Public Class frmMain
         Interpreter.MemoryIndex = 0
         Interpreter.Commands = Code.txtCode
         Interpreter.OutputBox = OutputForm.txtCode
+        Interpreter.InputBox = InputForm.txtCode
         ' The interpreter and the memory form hold the same array object, so edits made by either
         ' show up in the other.
         Interpreter.Memory = aMemory
@@ -91,6 +92,7 @@ Public Class frmMain
             lblMemoryIndex.Text = "Memory: " & Interpreter.MemoryIndex
         Catch ex As Exception
             MessageBox.Show("Out of memory bounds.", "Error")
+            Interpreter.Break()
             cmdReset_Click(Me, Nothing)
         End Try
 
@@ -131,6 +133,7 @@ Public Class frmMain
         ''Reset
         Interpreter.MemoryIndex = 0
         Interpreter.CommandIndex = 0
+        Interpreter.InputIndex = 0
         ' ReDim makes a new array, so both holders below must be pointed at it, or they keep
         ' showing the old cells.
         ReDim aMemory(1024)
@@ -143,6 +146,8 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdResize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResize.Click
+        Code.Left = 0
+        Code.Top = 0
         OutputForm.Left = 0
         OutputForm.Height = 120
         InputForm.Left = 0
