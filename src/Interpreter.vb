@@ -16,7 +16,7 @@ Public Class Interpreter
     ''' </summary>
     Public Sub Run(Optional ByVal Interval As Integer = 10, Optional ByVal Lenght As Integer = -1, Optional ByVal Direction As Integer = 1)
         bStop = False
-        While Not (bStop Or Lenght = 0 Or (CommandIndex >= Commands.TextLength And Direction > 0) Or (CommandIndex < 0 And Direction < 0)) 'Executes commands until end or Stop
+        While Not (bStop Or Lenght = 0 Or (CommandIndex >= Commands.TextLength And Direction > 0) Or (CommandIndex <= 0 And Direction < 0)) 'Executes commands until end or Stop
             ' Backward steps before executing and forward steps after, so CommandIndex stays just
             ' past the last executed command.
             If Direction < 0 Then
@@ -55,7 +55,7 @@ Public Class Interpreter
                     OutputBox.Text = OutputBox.Text.Substring(0, OutputBox.Text.Length - 1)
                 End If
             Case ","
-                If Direction > 0 Then
+                If Direction > 0 And InputIndex < InputBox.TextLength Then
                     cInput = Asc(InputBox.Text.Substring(InputIndex, 1))
                 End If
                 ' Going backward, cInput stays 0, so the cell is cleared and the input position
@@ -64,23 +64,30 @@ Public Class Interpreter
                 InputIndex += Direction
             Case "["
                 If Memory.GetValue(MemoryIndex) = 0 Then
-                    CommandIndex = FindIndex(Commands, CommandIndex, Commands.TextLength, "]", 1)
+                    CommandIndex = FindIndex(Commands, CommandIndex, Commands.TextLength - 1, "]", 1)
                 End If
             Case "]"
                 If Memory.GetValue(MemoryIndex) <> 0 Then
                     ' Run then adds Direction, so going forward execution lands on the "[" again.
-                    CommandIndex = FindIndex(Commands, CommandIndex, 1, "[", -1) - Direction
+                    CommandIndex = FindIndex(Commands, CommandIndex, 0, "[", -1) - Direction
                 End If
         End Select
         RaiseEvent MemoryLocationChanged()
     End Sub
 
     Private Function FindIndex(ByVal refBox As TextBox, ByVal Start As Integer, ByVal EndIndex As Integer, ByVal sChar As String, ByVal Direction As Integer) As Integer
+        Dim iDepth As Integer 'Open loops between Start and iPos, the one at Start included
         For iPos As Long = Start To EndIndex Step Direction
             If refBox.Text.Substring(CInt(iPos), 1) = sChar Then
-                Return CInt(iPos)
+                iDepth -= 1
+                If iDepth = 0 Then
+                    Return CInt(iPos)
+                End If
+            ElseIf "[]".Contains(refBox.Text.Substring(CInt(iPos), 1)) Then
+                iDepth += 1
             End If
         Next
+        Return EndIndex 'No match: the jump goes as far as the search went
     End Function
 
     ''' <summary>

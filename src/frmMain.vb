@@ -167,7 +167,7 @@ Public Class frmMain
 
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
 
-        openFile.ShowDialog()
+        If openFile.ShowDialog() <> DialogResult.OK Then Exit Sub
         If Not openFile.FileName.Length = 0 Then
             OpenProject(openFile.FileName)
         End If
@@ -176,7 +176,7 @@ Public Class frmMain
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
-        saveFile.ShowDialog()
+        If saveFile.ShowDialog() <> DialogResult.OK Then Exit Sub
         If Not saveFile.FileName.Length = 0 Then
             File.WriteAllText(saveFile.FileName, Code.txtCode.Text)
         End If

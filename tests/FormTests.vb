@@ -73,6 +73,13 @@ Public Class FormTests
         Assert.Equal("1", Box("Output").Text)
         Assert.Equal(New Integer() {0, 49}, CType(Memory().Memory, Integer()).Take(2))
         Assert.Equal("49", List().Items(1).SubItems(1).Text)
+        Click("cmdReset")
+        Box("Code editor").Text = "++[>+++[>++++++++<-]<-]>>+.>["
+        Using Answer(Sub(f) f.Close())
+            Click("cmdPlay")
+        End Using
+        Assert.Equal("11", Box("Output").Text)
+        Assert.Equal(49, Memory().Memory(2))
     End Sub
 
     <Fact>
@@ -116,9 +123,10 @@ Public Class FormTests
     <Fact>
     Public Sub InputIsReadAndResetStartsItAgain()
         Box("Input").Text = "AB"
-        Box("Code editor").Text = ",.>,."
+        Box("Code editor").Text = ",.>,.>+,"
         Click("cmdPlay")
         Assert.Equal("AB", Box("Output").Text)
+        Assert.Equal(0, Memory().Memory(2))
         Click("cmdReset")
         Assert.Equal("Command: 0", Status("lblCommandIndex"))
         Assert.Equal("Memory: 0", Status("lblMemoryIndex"))
@@ -157,6 +165,13 @@ Public Class FormTests
         Assert.Equal("+ä.", Box("Code editor").Text)
         Assert.Equal("", Box("Output").Text)
         Assert.Equal(0, Memory().Memory(0))
+        Box("Code editor").Text = "+"
+        Using Answer(Sub(f) f.Close())
+            Click("cmdOpen")
+            Click("cmdSave")
+        End Using
+        Assert.Equal("+", Box("Code editor").Text)
+        Assert.Equal("+ä.", File.ReadAllText(bfcFile))
         File.Delete(bfcFile)
     End Sub
 
