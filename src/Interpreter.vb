@@ -78,14 +78,15 @@ Public Class Interpreter
     Private Function FindIndex(ByVal refBox As TextBox, ByVal Start As Integer, ByVal EndIndex As Integer, ByVal sChar As String, ByVal Direction As Integer) As Integer
         Dim iDepth As Integer 'Open loops between Start and iPos, the one at Start included
         For iPos As Long = Start To EndIndex Step Direction
-            If refBox.Text.Substring(CInt(iPos), 1) = sChar Then
-                iDepth -= 1
-                If iDepth = 0 Then
-                    Return CInt(iPos)
-                End If
-            ElseIf "[]".Contains(refBox.Text.Substring(CInt(iPos), 1)) Then
-                iDepth += 1
-            End If
+            Select Case refBox.Text.Substring(CInt(iPos), 1)
+                Case sChar
+                    iDepth -= 1
+                    If iDepth = 0 Then
+                        Return CInt(iPos)
+                    End If
+                Case "[", "]"
+                    iDepth += 1
+            End Select
         Next
         Return EndIndex 'No match: the jump goes as far as the search went
     End Function
