@@ -50,7 +50,7 @@ Public Class Interpreter
                 Memory.SetValue(Memory.GetValue(MemoryIndex) - Direction, MemoryIndex)
             Case "."
                 If Direction > 0 Then
-                    OutputBox.Text += ChrW(CInt(Memory.GetValue(MemoryIndex)))
+                    OutputBox.Text += ChrW(Memory.GetValue(MemoryIndex))
                 Else
                     OutputBox.Text = OutputBox.Text.Substring(0, OutputBox.Text.Length - 1)
                 End If
@@ -77,12 +77,12 @@ Public Class Interpreter
 
     Private Function FindIndex(ByVal refBox As TextBox, ByVal Start As Integer, ByVal EndIndex As Integer, ByVal sChar As String, ByVal Direction As Integer) As Integer
         Dim iDepth As Integer 'Open loops between Start and iPos, the one at Start included
-        For iPos As Long = Start To EndIndex Step Direction
-            Select Case refBox.Text.Substring(CInt(iPos), 1)
+        For iPos As Integer = Start To EndIndex Step Direction
+            Select Case refBox.Text.Substring(iPos, 1)
                 Case sChar
                     iDepth -= 1
                     If iDepth = 0 Then
-                        Return CInt(iPos)
+                        Return iPos
                     End If
                 Case "[", "]"
                     iDepth += 1

@@ -7,7 +7,7 @@ Public Class frmMemory
             Return aMemory
         End Get
         Set(ByVal value As Object)
-            aMemory = CType(value, Array)
+            aMemory = value
             ' In virtual mode rows are requested on demand, so the list size must follow the array
             ' length.
             lstMemory.VirtualListSize = aMemory.Length
@@ -23,7 +23,7 @@ Public Class frmMemory
     ''' Pass a fresh item, because each call adds another value subitem.
     ''' </summary>
     Public Sub UpdateItem(ByVal Index As Long, ByVal Item As ListViewItem)
-        Item.Text = CStr(Index)
+        Item.Text = Index
         Item.SubItems.Add(aMemory.GetValue(Index))
     End Sub
 End Class
