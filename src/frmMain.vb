@@ -19,14 +19,14 @@ Public Class frmMain
     Public Sub OpenProject(ByVal sFile As String)
 
         Dim sContent As String = ""
-        Dim x As New UTF8Encoding
+        Dim Utf8 As New UTF8Encoding
 
         ' In VB this gives indices 0 to 1024, so 1025 cells, all zero.
         ReDim aMemory(1024)
 
         ''If File Exists Then load it
         If System.IO.File.Exists(sFile) Then
-            sContent = x.GetString(File.ReadAllBytes(sFile))
+            sContent = Utf8.GetString(File.ReadAllBytes(sFile))
         End If
 
         ''Code-Editor
